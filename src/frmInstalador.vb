@@ -20,7 +20,10 @@ Public Class frmInstalador
         If File.Exists(lFileSaveWithPath) Then File.Delete(lFileSaveWithPath)
 
         Dim client As New WebClient()
-        client.DownloadFile(lAddress, lFileSaveWithPath)
+        Try
+            client.DownloadFile(lAddress, lFileSaveWithPath)
+        Catch ex As WebException
+        End Try
         Cursor.Current = Cursors.Default
 
         If Not File.Exists(lFileSaveWithPath) Then

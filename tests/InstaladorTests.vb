@@ -25,14 +25,21 @@ Public Class InstaladorTests
         Assert.Contains("Install stand-in ran from " & Folder & "/c:\windows\temp\install_2.5.exe", output)
     End Sub
 
-    <Fact>
-    Sub RefusesAFileUnderTenThousandBytes()
-        Dim p = Start("bash", Root & "/stubs/start.sh 2.5 0")
+    ' Closes the message box with Return; the program must then end by itself.
+    Private Function RefuseWithMessage(program As String, arguments As String) As String
+        Dim p = Start(program, arguments)
         Dim keys = Start("timeout", "60 xdotool search --sync --name ^Instalador$ key --window %1 Return")
         Finish(keys)
         Dim output = Finish(p)
         Assert.Equal(0, keys.ExitCode)
         Assert.Equal(0, p.ExitCode)
-        Assert.DoesNotContain("Install stand-in ran", output)
+        Return output
+    End Function
+
+    <Fact>
+    Sub RefusesAFileUnderTenThousandBytesOrAFailedDownload()
+        Assert.DoesNotContain("Install stand-in ran", RefuseWithMessage("bash", Root & "/stubs/start.sh 2.5 0"))
+        ' Again with the update server down: nothing listens on the port.
+        RefuseWithMessage("env", "http_proxy=http://127.0.0.1:9 mono Instalador_2.5.exe")
     End Sub
 End Class
