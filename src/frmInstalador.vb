@@ -12,6 +12,10 @@ Public Class frmInstalador
     Private Sub INICIAR_Download()
         Cursor.Current = Cursors.WaitCursor
         Dim lInstalador As String = Path.GetFileNameWithoutExtension(Application.ExecutablePath)
+        If Not lInstalador.Contains("_") Then
+            MsgBox("Não consegui obter a instalação")
+            End
+        End If
 
         Dim lVersao As String = lInstalador.Split("_"c)(1)
         Dim lAddress As String = "http://www.updates-host.example/upd/" + lVersao + "/Install_" + lVersao + ".exe"
